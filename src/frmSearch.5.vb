@@ -222,7 +222,7 @@ Partial Public Class frmSearch
             End If
 
             If txtMemo.Text <> "" Then
-                cConditions.Conditions.Add(New clsConditions.Condition("メモ", "webcomment", txtMemo.Text, clsConditions.CondType.LikeType))
+                cConditions.Conditions.Add(New clsConditions.Condition("メモ", "memo", txtMemo.Text, clsConditions.CondType.LikeType))
             End If
 
             Dim tokusen As List(Of Integer) = Nothing

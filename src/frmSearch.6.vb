@@ -566,6 +566,14 @@ Partial Public Class frmSearch
         End Try
     End Sub
 
+    Private Sub Txt_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAddress.Enter, txtName.Enter, txtWebComment.Enter, txtMemo.Enter
+        Try
+            CType(sender, TextBox).SelectAll()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
     Private Sub NumberTxt_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBus.Leave, txtWalk.Leave, txtCar.Leave, txtRoomCountT.Leave, txtRoomCountF.Leave, txtPriceT.Leave, txtPriceF.Leave, txtTPriceT.Leave, txtTPriceF.Leave, txtIncomeT.Leave, txtIncomeF.Leave, txtInterestT.Leave, txtInterestF.Leave, txtAdminT.Leave, txtAdminF.Leave, txtParkingT.Leave, txtParkingF.Leave, txtRepairT.Leave, txtRepairF.Leave, txtLandT.Leave, txtLandF.Leave, txtFloorT.Leave, txtFloorF.Leave, txtBuildT.Leave, txtBuildF.Leave, txtConstYears.Leave, txtAddDate.Leave, txtPointT.Leave, txtPointF.Leave
         Try
             Dim target As TextBox = CType(sender, TextBox)

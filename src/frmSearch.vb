@@ -87,7 +87,23 @@ Partial Public Class frmSearch
     ''' <param name="wParam">ON/OFF切替（ON:0 OFF:0以外）</param>
     ''' <param name="lParam">NULL</param>
     ''' <returns>正常終了の場合、ゼロ以外を返す</returns>
-    Public Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Object) As Integer
+    Public Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+
+    ''' <summary>検索画面の起動モード</summary>
+    Public Enum SearchModes
+        Normal
+        HP
+    End Enum
+
+    ''' <summary>検索スレッド停止の理由</summary>
+    Private Enum CancelTypes
+        None
+        ReTry
+        FromClose
+    End Enum
+
+    ''' <summary>検索完了時に画面スレッドで結果を表示する</summary>
+    Private Delegate Sub SearchComleteDelegate(ByVal Dt As DataTable)
 
     ''' <summary>クローズイベント</summary>
     Public Const WM_CLOSE As Integer = &H10
