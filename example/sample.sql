@@ -43,6 +43,6 @@ INSERT INTO bukken (bukken_no, bukken_name, syubetu, bunrui, koukaioption, syumo
 -- feature that the property has.
 UPDATE bukken SET tokusen_id = hex(zeroblob(100)), tokusyoku_id = hex(zeroblob(100));
 UPDATE bukken SET tokusen_id = substr(tokusen_id, 1, 1) || '1' || substr(tokusen_id, 3) WHERE bukken_no IN (1, 4, 9, 11);
-UPDATE bukken SET tokusen_id = substr(tokusen_id, 1, 2) || '1' || substr(tokusen_id, 4) WHERE bukken_no IN (1, 6, 10);
+UPDATE bukken SET tokusen_id = substr(tokusen_id, 1, 2) || '1' || substr(tokusen_id, 4) WHERE bukken_no IN (3, 6, 10);
 UPDATE bukken SET tokusyoku_id = substr(tokusyoku_id, 1, 1) || '1' || substr(tokusyoku_id, 3) WHERE bukken_no IN (1, 4, 7, 9, 11);
 UPDATE bukken SET tokusyoku_id = substr(tokusyoku_id, 1, 2) || '1' || substr(tokusyoku_id, 4) WHERE bukken_no IN (2, 4, 8, 10, 12);
