@@ -271,4 +271,227 @@ Public Class SearchFormTests
              End Sub)
     End Sub
 
+    ''' <summary>Every condition on the form: the boxes checked and the texts typed.</summary>
+    Private Shared Function Snapshot(ByVal f As frmSearch) As String
+        Dim Parts As New List(Of String)
+        Dim Walk As Action(Of Control) = Nothing
+        Walk = Sub(c)
+                   If TypeOf c Is CheckBox OrElse TypeOf c Is RadioButton Then
+                       If CType(c, Object).Checked Then Parts.Add(If(TypeOf c.Parent Is DataCheckBox, c.Parent.Name, c.Name))
+                   ElseIf (TypeOf c Is TextBox OrElse TypeOf c Is ComboBox) AndAlso c.Text <> "" Then
+                       Parts.Add(c.Name & "=" & c.Text)
+                   End If
+                   For Each Child As Control In c.Controls
+                       Walk(Child)
+                   Next
+               End Sub
+        Walk(f)
+        Return String.Join(" ", Parts)
+    End Function
+
+    Private Shared Sub SetConditions(ByVal f As frmSearch)
+        Ctl(Of RadioButton)(f, "rbtnSyubetu2").Checked = True
+        For Each Name As String In {"chkBunrui1", "chkOption1", "chkJisya"}
+            Ctl(Of CheckBox)(f, Name).Checked = True
+        Next
+        For Each Name As String In {"chkLine2", "chkStation1-3", "chkMadori1", "chkMadori3", "chkTokusen1", "chkTokusyoku3"}
+            Ctl(Of DataCheckBox)(f, Name).CheckBox.Checked = True
+        Next
+        For Each Setting As String In {"cmbSyumoku=新築マンション", "cmbKubun=売買", "txtWalk=10", "txtAddress=東京", "txtRoomCountF=1", "txtPriceT=6,000",
+                                       "txtAdminT=20,000", "txtRepairF=5,000", "cmbParking=空有", "txtParkingT=30,000", "txtFloorF=2", "txtPointF=50", "cmbKouzou=RC造", "cmbHoukou=南",
+                                       "txtConstYears=30", "txtAddDate=4,000", "cmbESchool=第一小学校", "cmbJSchool=第一中学校", "txtName=茅場町マンション", "txtWebComment=ペット", "txtMemo=角"}
+            Ctl(Of Control)(f, Setting.Split("="c)(0)).Text = Setting.Split("="c)(1)
+        Next
+    End Sub
+
+    ''' <summary>Answers the name dialog: an empty name keeps it open, then Name is saved.</summary>
+    Private Shared Function NameAs(ByVal Name As String) As Action(Of Form)
+        Return Sub(d)
+                   Ctl(Of TextBox)(d, "txtSetName").Text = ""
+                   Press(d, "保存")
+                   Assert.True(d.Visible)
+                   Ctl(Of TextBox)(d, "txtSetName").Text = Name
+                   Press(d, "保存")
+               End Sub
+    End Function
+
+    <Fact>
+    Public Sub SaveAsNewStoresTheConditionsUnderAName()
+        Dim gPath As String = MakeDb()
+        OnUI(Sub()
+                 Dim f As frmSearch = Open(gPath)
+                 SetConditions(f)
+                 Search(f)
+                 Answering(Sub() Ctl(Of Button)(f, "btnAdd").PerformClick(), Sub(d) Press(d, "キャンセル"))
+                 Assert.Empty(Rows(gPath, "SELECT * FROM SearchSet"))
+                 Answering(Sub() Ctl(Of Button)(f, "btnAdd").PerformClick(), NameAs("茅場町"))
+                 Assert.Equal("物件検索[茅場町]", f.Text)
+                 Dim SetRow As DataRow = Rows(gPath, "SELECT * FROM SearchSet")(0)
+                 Assert.Equal({"0", "1", "茅場町", "", "False", "0"}, SetRow.ItemArray.Select(Function(x) x.ToString).ToArray)
+                 Assert.Equal(33, Rows(gPath, "SELECT * FROM SearchConditions WHERE SetID = 0").Count)
+                 Assert.True(Ctl(Of Label)(f, "lblSuccess").Visible)
+                 Threading.Thread.Sleep(1100)
+                 PumpUntil(Function() Not Ctl(Of Label)(f, "lblSuccess").Visible)
+
+                 ' A second set takes the next SetID.
+                 Answering(Sub() Ctl(Of Button)(f, "btnAdd").PerformClick(), NameAs("二つ目"))
+                 Assert.Equal(1L, Rows(gPath, "SELECT * FROM SearchSet WHERE SetName = '二つ目'")(0)("SetID"))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OverwriteReplacesTheCurrentSet()
+        Dim gPath As String = MakeDb()
+        OnUI(Sub()
+                 Dim f As frmSearch = Open(gPath)
+                 Ctl(Of TextBox)(f, "txtPriceF").Text = "3,000"
+                 Search(f)
+                 ' With no current set, 上書き保存 asks for a name, as 新規保存 does.
+                 Answering(Sub() Ctl(Of Button)(f, "btnUpd").PerformClick(), NameAs("価格"))
+                 Ctl(Of TextBox)(f, "txtPriceF").Text = "5,000"
+                 Ctl(Of CheckBox)(f, "chkJisya").Checked = True
+                 Search(f)
+                 Ctl(Of Button)(f, "btnUpd").PerformClick()
+                 Assert.True(Ctl(Of Label)(f, "lblSuccess").Visible)
+                 Assert.Equal(1, Rows(gPath, "SELECT * FROM SearchSet").Count)
+                 Dim Conds As DataRowCollection = Rows(gPath, "SELECT * FROM SearchConditions WHERE SetID = 0 ORDER BY CondID")
+                 Assert.Equal("5000", Conds.Cast(Of DataRow).First(Function(r) r("LocalName").ToString = "価格")("FromValue"))
+                 Assert.Contains(Conds.Cast(Of DataRow), Function(r) r("LocalName").ToString = "自社")
+
+                 ' A set deleted meanwhile can't be overwritten.
+                 Sqlite(gPath & "B_db/B6ProDB.mdb", "DELETE FROM SearchConditions; DELETE FROM SearchSet")
+                 Ctl(Of Label)(f, "lblSuccess").Visible = False
+                 Ctl(Of Button)(f, "btnUpd").PerformClick()
+                 Assert.True(Ctl(Of Label)(f, "lblFailed").Visible)
+                 Assert.Empty(Rows(gPath, "SELECT * FROM SearchConditions"))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReadingASavedSetPutsItsConditionsBackAndSearches()
+        Dim gPath As String = MakeDb()
+        OnUI(Sub()
+                 Dim f As frmSearch = Open(gPath)
+                 SetConditions(f)
+                 Search(f)
+                 Dim Before As String = Snapshot(f)
+                 Answering(Sub() Ctl(Of Button)(f, "btnAdd").PerformClick(), NameAs("全部"))
+                 Ctl(Of Button)(f, "btnClear").PerformClick()
+                 Ctl(Of RadioButton)(f, "rbtnSyubetu1").Checked = True
+                 Assert.NotEqual(Before, Snapshot(f))
+
+                 Dim Grid As DataGridView = Ctl(Of DataGridView)(f, "grdBukken")
+                 Dim Shown As Boolean = False
+                 AddHandler Grid.DataSourceChanged, Sub() Shown = True
+                 Answering(Sub() Ctl(Of Button)(f, "btnRestore").PerformClick(),
+                           Sub(l)
+                               Dim List As DataGridView = Ctl(Of DataGridView)(l, "grdSearchSet")
+                               List.CurrentCell = List.Rows(0).Cells("SetName")
+                               List.ContextMenuStrip.Items("tsmiRead").PerformClick()
+                           End Sub)
+                 PumpUntil(Function() Shown AndAlso f.Cursor Is Cursors.Default)
+                 Assert.Equal(Before, Snapshot(f))
+                 Assert.Equal("物件検索[全部]", f.Text)
+                 Assert.Equal({4L}, CType(Grid.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CLng(r("bukken_no"))).ToArray)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheArrowTurnsTheSplit()
+        Dim gPath As String = MakeDb()
+        OnUI(Sub()
+                 Dim f As frmSearch = Open(gPath)
+                 Dim Pic As PictureBox = Ctl(Of PictureBox)(f, "picOrientation")
+                 Dim Split As SplitContainer = Ctl(Of SplitContainer)(f, "SplitContainer")
+                 Dim Down As Image = Pic.Image
+                 Assert.Equal(Orientation.Horizontal, Split.Orientation)
+                 Raise(Pic, "OnClick", EventArgs.Empty)
+                 Assert.Equal(Orientation.Vertical, Split.Orientation)
+                 Assert.NotSame(Down, Pic.Image)
+                 Raise(Pic, "OnClick", EventArgs.Empty)
+                 Assert.Equal(Orientation.Horizontal, Split.Orientation)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EnterMovesTheFocus()
+        Dim gPath As String = MakeDb()
+        OnUI(Sub()
+                 Dim f As frmSearch = Open(gPath)
+                 Dim Bus As TextBox = Ctl(Of TextBox)(f, "txtBus")
+                 f.Activate()
+                 Bus.Focus()
+                 Application.DoEvents()
+                 Assert.True(Bus.Focused)
+                 Raise(f, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                 Assert.True(Ctl(Of TextBox)(f, "txtWalk").Focused)
+                 Raise(f, "OnKeyDown", New KeyEventArgs(Keys.Enter Or Keys.Shift))
+                 Assert.True(Bus.Focused)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ClosingSavesTheStateForTheHostAndTheNextOpening()
+        Dim gPath As String = MakeDb()
+        OnUI(Sub()
+                 Dim f As frmSearch = Open(gPath)
+                 Ctl(Of RadioButton)(f, "rbtnSyubetu3").Checked = True
+                 Ctl(Of TextBox)(f, "txtLandF").Text = "100"
+                 Search(f)
+                 Ctl(Of DataGridView)(f, "grdBukken").Columns("bukken_name").Width = 222
+                 Raise(Ctl(Of PictureBox)(f, "picOrientation"), "OnClick", EventArgs.Empty)
+                 f.Close()
+                 Assert.True(f.IsDisposed)
+                 Assert.Equal(2, f.LoadSyubetu)
+                 Assert.Equal("SELECT * FROM bukken WHERE syubetu = ? AND tochimenseki >= ? ORDER BY bukken_no", f.LastSQL)
+                 Assert.True(File.Exists(gPath & "SearchFormState.xml"))
+                 Assert.True(File.Exists(gPath & "GridState.xml"))
+
+                 Dim g As frmSearch = Open(gPath, f.LoadSyubetu)
+                 Assert.Equal(Orientation.Vertical, Ctl(Of SplitContainer)(g, "SplitContainer").Orientation)
+                 Search(g)
+                 Assert.Equal(222, Ctl(Of DataGridView)(g, "grdBukken").Columns("bukken_name").Width)
+             End Sub)
+    End Sub
+
+    ''' <summary>Holds the database locked, so that a search waits, until the lock is disposed.</summary>
+    Private Shared Function Lock(ByVal gPath As String) As IDisposable
+        Dim Cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & gPath & "B_db/B6ProDB.mdb")
+        Cn.Open()
+        Using Cmd As New Mono.Data.Sqlite.SqliteCommand("BEGIN EXCLUSIVE", Cn)
+            Cmd.ExecuteNonQuery()
+        End Using
+        Return Cn
+    End Function
+
+    <Fact>
+    Public Sub AClickDuringASearchRestartsIt()
+        Dim gPath As String = MakeDb()
+        OnUI(Sub()
+                 Dim f As frmSearch = Open(gPath)
+                 Dim Grid As DataGridView = Ctl(Of DataGridView)(f, "grdBukken")
+                 Using Lock(gPath)
+                     Ctl(Of Button)(f, "btnSearch").PerformClick()
+                     Ctl(Of TextBox)(f, "txtPriceF").Text = "4000"
+                     Ctl(Of Button)(f, "btnSearch").PerformClick()
+                 End Using
+                 PumpUntil(Function() f.Cursor Is Cursors.Default AndAlso Grid.DataSource IsNot Nothing AndAlso CType(Grid.DataSource, DataTable).Rows.Count = 2)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ClosingDuringASearchStopsItThenCloses()
+        Dim gPath As String = MakeDb()
+        OnUI(Sub()
+                 Dim f As frmSearch = Open(gPath)
+                 Using Lock(gPath)
+                     Ctl(Of Button)(f, "btnSearch").PerformClick()
+                     f.Close()
+                     Assert.False(f.IsDisposed)
+                 End Using
+                 PumpUntil(Function() f.IsDisposed)
+                 Assert.Equal("SELECT * FROM bukken WHERE syubetu = ? ORDER BY bukken_no", f.LastSQL)
+             End Sub)
+    End Sub
+
 End Class
