@@ -59,11 +59,11 @@ Public Class clsLog
         Dim i As Integer
 
         '※直近1000件を超えたら古い方から行を削除
-        LogArray = LogText.Split(vbCrLf)
+        LogArray = LogText.Split(New String() {vbCrLf}, StringSplitOptions.None)
         If LogArray.Length >= 1000 Then
             stwk = strLog + vbCrLf
             For i = 0 To 998
-                stwk += LogArray(i)
+                stwk += LogArray(i) + vbCrLf
             Next
         Else
             stwk = strLog + vbCrLf + LogText
