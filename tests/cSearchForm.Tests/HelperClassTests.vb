@@ -75,11 +75,13 @@ Public Class HelperClassTests
 
     <Fact>
     Public Sub ADataCheckBoxShowsItsFocusInItsTextColour()
-        Dim Box As New DataCheckBox With {.SelectColor = Color.Plum, .DefaultColor = Color.Navy}
-        Raise(Box.CheckBox, "OnEnter", EventArgs.Empty)
-        Assert.Equal(Color.Plum, Box.CheckBox.ForeColor)
-        Raise(Box.CheckBox, "OnLeave", EventArgs.Empty)
-        Assert.Equal(Color.Navy, Box.CheckBox.ForeColor)
+        OnUI(Sub()
+                 Dim Box As New DataCheckBox With {.SelectColor = Color.Plum, .DefaultColor = Color.Navy}
+                 Raise(Box.CheckBox, "OnEnter", EventArgs.Empty)
+                 Assert.Equal(Color.Plum, Box.CheckBox.ForeColor)
+                 Raise(Box.CheckBox, "OnLeave", EventArgs.Empty)
+                 Assert.Equal(Color.Navy, Box.CheckBox.ForeColor)
+             End Sub)
     End Sub
 
 End Class
