@@ -11,12 +11,6 @@ Public Class ItemData
         _Number = Number
     End Sub
 
-    Public ReadOnly Property Number() As Integer
-        Get
-            Return _Number
-        End Get
-    End Property
-
     ''' <summary>コンボボックスはこの名称を表示し、Textとして返す。</summary>
     Public Overrides Function ToString() As String
         Return _Text

@@ -131,19 +131,7 @@ Public Class clsConditions
         Sql &= " ORDER BY bukken_no"
         _LastSQL = Sql
 
-        Dim Dt As New DataTable
-        Dim Cn As OleDb.OleDbConnection = clsDB.OpenDB(_gPath)
-        If Cn Is Nothing Then Throw New InvalidOperationException("データベースを開けません。")
-        Try
-            Using Cmd As OleDb.OleDbCommand = NewCommand(Cn, Nothing, Sql, Values.ToArray)
-                Using Da As New OleDb.OleDbDataAdapter(Cmd)
-                    Da.Fill(Dt)
-                End Using
-            End Using
-        Finally
-            clsDB.CloseDB(Cn)
-        End Try
-        RaiseEvent SearchComplete(Dt)
+        RaiseEvent SearchComplete(Query(Sql, Values.ToArray))
     End Sub
 
     ''' <summary>条件一つ分の WHERE 句を足す。何も指定のない条件は何も足さない。</summary>
@@ -253,21 +241,8 @@ Public Class clsConditions
 
     ''' <summary>そのセットの条件を、保存した順に Conditions へ読み戻す。</summary>
     Public Sub Restore(ByVal SetID As Integer)
-        Dim Dt As New DataTable
-        Dim Cn As OleDb.OleDbConnection = clsDB.OpenDB(_gPath)
-        If Cn Is Nothing Then Throw New InvalidOperationException("データベースを開けません。")
-        Try
-            Using Cmd As OleDb.OleDbCommand = NewCommand(Cn, Nothing, "SELECT * FROM SearchConditions WHERE SetID = ? ORDER BY CondID", SetID)
-                Using Da As New OleDb.OleDbDataAdapter(Cmd)
-                    Da.Fill(Dt)
-                End Using
-            End Using
-        Finally
-            clsDB.CloseDB(Cn)
-        End Try
-
         Conditions = New List(Of Condition)
-        For Each row As DataRow In Dt.Rows
+        For Each row As DataRow In Query("SELECT * FROM SearchConditions WHERE SetID = ? ORDER BY CondID", SetID).Rows
             Dim c As New Condition(row("LocalName").ToString, row("FieldName").ToString, CType(CInt(row("CondType")), CondType))
             c.LocalName2 = row("LocalName2").ToString
             c.FieldName2 = row("FieldName2").ToString
@@ -290,6 +265,23 @@ Public Class clsConditions
             Conditions.Add(c)
         Next
     End Sub
+
+    ''' <summary>SELECT 一つの結果を返す。データベースを開けない、読めないときは例外になる。</summary>
+    Private Function Query(ByVal Sql As String, ByVal ParamArray Values() As Object) As DataTable
+        Dim Dt As New DataTable
+        Dim Cn As OleDb.OleDbConnection = clsDB.OpenDB(_gPath)
+        If Cn Is Nothing Then Throw New InvalidOperationException("データベースを開けません。")
+        Try
+            Using Cmd As OleDb.OleDbCommand = NewCommand(Cn, Nothing, Sql, Values)
+                Using Da As New OleDb.OleDbDataAdapter(Cmd)
+                    Da.Fill(Dt)
+                End Using
+            End Using
+        Finally
+            clsDB.CloseDB(Cn)
+        End Try
+        Return Dt
+    End Function
 
     Private Shared Function NewCommand(ByVal Cn As OleDb.OleDbConnection, ByVal Trn As OleDb.OleDbTransaction, ByVal Sql As String, ByVal ParamArray Values() As Object) As OleDb.OleDbCommand
         Dim Cmd As New OleDb.OleDbCommand(Sql, Cn, Trn)
