@@ -227,8 +227,10 @@ Partial Public Class frmSearch
             Throw ex
         Finally
             clsDB.CloseDB(cOleDB)
-            ret.Dispose()
-            ret = Nothing
+            If ret IsNot Nothing Then
+                ret.Dispose()
+                ret = Nothing
+            End If
         End Try
 
     End Sub

@@ -79,8 +79,10 @@ Partial Public Class frmSearch
                     Catch ex As Exception
                         Throw ex
                     Finally
-                        rs2Read.Dispose()
-                        rs2Read = Nothing
+                        If Not rs2Read Is Nothing Then
+                            rs2Read.Dispose()
+                            rs2Read = Nothing
+                        End If
                     End Try
                 Next
             End If
@@ -88,8 +90,10 @@ Partial Public Class frmSearch
             Throw ex
         Finally
             clsDB.CloseDB(adoCon)
-            rsRead.Dispose()
-            rsRead = Nothing
+            If Not rsRead Is Nothing Then
+                rsRead.Dispose()
+                rsRead = Nothing
+            End If
         End Try
 
     End Sub
@@ -204,8 +208,10 @@ Partial Public Class frmSearch
             Throw ex
         Finally
             clsDB.CloseDB(adoCon)
-            rsRead.Dispose()
-            rsRead = Nothing
+            If Not rsRead Is Nothing Then
+                rsRead.Dispose()
+                rsRead = Nothing
+            End If
         End Try
     End Sub
 
@@ -550,11 +556,12 @@ Partial Public Class frmSearch
             setCombo()
             setTokusen()
             setTokusyoku()
+        Catch ex As Exception
+            Throw ex
+        Finally
             flpMain1.Enabled = True
             SendMessage(flpMain1.Handle, WM_SETREDRAW, 1, 0)
             flpMain1.Refresh()
-        Catch ex As Exception
-            Throw ex
         End Try
     End Sub
 

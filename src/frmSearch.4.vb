@@ -535,9 +535,8 @@ Partial Public Class frmSearch
         If bwSearch.IsBusy Then
             'スレッドが走っている場合は、停止命令
             CancelType = CancelTypes.ReTry
-            ' Cancellation is only a request. e.Cancelled is True only if the DoWork handler sets
-            ' e.Cancel. If the worker finishes normally instead, CancelType is reset to None on
-            ' completion and the pending restart is dropped.
+            ' Cancellation is only a request. If the worker finishes normally instead, the
+            ' restart still happens on completion, because CancelType is ReTry.
             bwSearch.CancelAsync()
         Else
             SearchStart()
@@ -552,8 +551,9 @@ Partial Public Class frmSearch
     ''' <remarks></remarks>
     Private Sub bwSearch_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwSearch.RunWorkerCompleted
         Me.Cursor = Cursors.Default
-        ' A normal finish ignores CancelType and simply resets it.
-        If e.Cancelled Then  '中断された場合
+        ' A stop asked for after the worker's last check ends as a normal finish, so CancelType
+        ' is acted on whether or not the run was cancelled.
+        If e.Cancelled Or CancelType <> CancelTypes.None Then  '中断された場合
             Select Case CancelType
                 Case CancelTypes.None
                     'スレッド中止の通常処理

@@ -97,7 +97,7 @@ Public Module Helpers
     ''' <summary>
     ''' While Action runs, answers each modal form that opens (a message box, the name dialog, the
     ''' condition list) with the next of Answers, which gets that form and does what a user would.
-    ''' Fails unless every answer found its form.
+    ''' Fails unless every answer found its form; a form beyond them is closed, and fails too.
     ''' </summary>
     Public Sub Answering(ByVal Action As Action, ByVal ParamArray Answers() As Action(Of Form))
         Dim Known As New List(Of Form)(Application.OpenForms.Cast(Of Form))
@@ -105,11 +105,11 @@ Public Module Helpers
         Dim Timer As New Timer With {.Interval = 50}
         AddHandler Timer.Tick,
             Sub()
-                Dim Open As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) Not Known.Contains(f) AndAlso f.Visible)
-                If Open Is Nothing OrElse n >= Answers.Length Then Return
+                Dim Open As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) Not Known.Contains(f) AndAlso f.Visible AndAlso f.Modal)
+                If Open Is Nothing Then Return
                 Known.Add(Open)
                 n += 1
-                Answers(n - 1)(Open)
+                If n > Answers.Length Then Open.Close() Else Answers(n - 1)(Open)
             End Sub
         Timer.Start()
         Try

@@ -48,6 +48,21 @@ Public Class SearchFormTests
                  Assert.Equal({"高利回り", "一棟売り"}, Ctl(Of FlowLayoutPanel)(f, "flpTokusen").Controls.Cast(Of DataCheckBox).Select(Function(c) c.CheckBox.Text).ToArray)
                  Assert.Equal({"満室", "駐車場付"}, Ctl(Of FlowLayoutPanel)(f, "flpTokusyoku").Controls.Cast(Of DataCheckBox).Select(Function(c) c.CheckBox.Text).ToArray)
              End Sub)
+
+        ' A master that can't be read leaves its part empty; the rest opens with no error shown.
+        Dim Broken As String = MakeDb()
+        Sqlite(Broken & "B_db/B6ProDB.mdb", "DROP TABLE B_種別マスタ; DROP TABLE 駅名マスタ; DROP TABLE B_間取マスタ")
+        Dim NoLines As String = MakeDb()
+        Sqlite(NoLines & "B_db/B6ProDB.mdb", "DROP TABLE 沿線マスタ")
+        OnUI(Sub()
+                 For Each p As String In {Broken, NoLines}
+                     Dim f As frmSearch = Nothing
+                     Answering(Sub() f = Open(p))
+                     Assert.Empty(Ctl(Of FlowLayoutPanel)(f, "flpStation").Controls)
+                     Assert.Equal({"", "売買", "賃貸"}, Items(Ctl(Of ComboBox)(f, "cmbKubun")))
+                     Assert.Equal({"南向き", "角地"}, Ctl(Of FlowLayoutPanel)(f, "flpTokusyoku").Controls.Cast(Of DataCheckBox).Select(Function(c) c.CheckBox.Text).ToArray)
+                 Next
+             End Sub)
     End Sub
 
     <Fact>
@@ -464,6 +479,23 @@ Public Class SearchFormTests
         Return Cn
     End Function
 
+    ''' <summary>
+    ''' Does Act once the search's results are shown, after the worker has ended and before the
+    ''' form handles its end.
+    ''' </summary>
+    Private Shared Sub AfterTheWorker(ByVal f As frmSearch, ByVal Act As Action)
+        Dim Grid As DataGridView = Ctl(Of DataGridView)(f, "grdBukken")
+        Dim Shown As EventHandler = Nothing
+        Shown = Sub()
+                    RemoveHandler Grid.DataSourceChanged, Shown
+                    f.BeginInvoke(New MethodInvoker(Sub()
+                                                        Threading.Thread.Sleep(500)
+                                                        Act()
+                                                    End Sub))
+                End Sub
+        AddHandler Grid.DataSourceChanged, Shown
+    End Sub
+
     <Fact>
     Public Sub AClickDuringASearchRestartsIt()
         Dim gPath As String = MakeDb()
@@ -476,6 +508,15 @@ Public Class SearchFormTests
                      Ctl(Of Button)(f, "btnSearch").PerformClick()
                  End Using
                  PumpUntil(Function() f.Cursor Is Cursors.Default AndAlso Grid.DataSource IsNot Nothing AndAlso CType(Grid.DataSource, DataTable).Rows.Count = 2)
+
+                 ' A click after the worker's last look for a stop, before its end is handled.
+                 Ctl(Of TextBox)(f, "txtPriceF").Text = ""
+                 AfterTheWorker(f, Sub()
+                                       Ctl(Of TextBox)(f, "txtPriceF").Text = "4000"
+                                       Ctl(Of Button)(f, "btnSearch").PerformClick()
+                                   End Sub)
+                 Ctl(Of Button)(f, "btnSearch").PerformClick()
+                 PumpUntil(Function() f.Cursor Is Cursors.Default AndAlso CType(Grid.DataSource, DataTable).Rows.Count = 2)
              End Sub)
     End Sub
 
@@ -491,6 +532,12 @@ Public Class SearchFormTests
                  End Using
                  PumpUntil(Function() f.IsDisposed)
                  Assert.Equal("SELECT * FROM bukken WHERE syubetu = ? ORDER BY bukken_no", f.LastSQL)
+
+                 ' Closing after the worker's last look for a stop, before its end is handled.
+                 Dim g As frmSearch = Open(gPath)
+                 AfterTheWorker(g, AddressOf g.Close)
+                 Ctl(Of Button)(g, "btnSearch").PerformClick()
+                 PumpUntil(Function() g.IsDisposed)
              End Sub)
     End Sub
 
