@@ -7,7 +7,9 @@ Imports System
 Public Class clsLog
     Implements IDisposable
 
-    Private _gPath As String
+    ' The log's folder is the program's own, since the constructor reads the file before gPath
+    ' can be set.
+    Private _gPath As String = Application.StartupPath
     ''' <summary>
     ''' The constructor already checks, creates and reads the file using _gPath. Setting gPath
     ''' afterwards does not reread the file.

@@ -52,15 +52,16 @@ Public Class HelperClassTests
 
     <Fact>
     Public Sub TheLogKeepsTheNewestThousandEntriesFirst()
-        ' clsLog's own folder is the root, so a name with a folder in it puts the file there.
-        Dim Name As String = Path.GetTempPath().TrimStart("/"c) & "cSearchForm-" & Guid.NewGuid.ToString("N") & ".log"
+        ' The log sits in the program's folder.
+        Dim Name As String = "cSearchForm-" & Guid.NewGuid.ToString("N") & ".log"
+        Dim LogPath As String = Path.Combine(Application.StartupPath, Name)
         Using Log As New clsLog(Name)
             For i As Integer = 1 To 1005
                 Log.WriteLog("entry " & i)
             Next
             Log.WriteResult("result", False)
         End Using
-        Dim Lines() As String = File.ReadAllText("/" & Name, Text.Encoding.GetEncoding("shift_jis")).Split({vbCrLf}, StringSplitOptions.None)
+        Dim Lines() As String = File.ReadAllText(LogPath, Text.Encoding.GetEncoding("shift_jis")).Split({vbCrLf}, StringSplitOptions.None)
         Assert.EndsWith(" entry 1005", Lines(0))
         Assert.EndsWith(" entry 7", Lines(998))
         Assert.EndsWith(" entry 6", Lines(999))
@@ -70,7 +71,8 @@ Public Class HelperClassTests
         Using Log As New clsLog(Name, True)
             Assert.Equal("", Log.LogText)
         End Using
-        Assert.Equal(0, New FileInfo("/" & Name).Length)
+        Assert.Equal(0, New FileInfo(LogPath).Length)
+        File.Delete(LogPath)
     End Sub
 
     <Fact>
