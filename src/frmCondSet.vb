@@ -231,11 +231,13 @@ Public Class frmCondSet
 
                         Try
                             ' ***  変更名称でのデータ更新
-                            clsDB.UpdateData(db, "UPDATE SearchSet SET SetName = '" & Replace(frmF.SetName, "'", "''") & "' WHERE SetID = " & frmF.SetID, Nothing, False)
+                            If clsDB.UpdateData(db, "UPDATE SearchSet SET SetName = '" & Replace(frmF.SetName, "'", "''") & "' WHERE SetID = " & frmF.SetID, Nothing, False) = False Then
+                                Throw New Exception("UPDATE SearchSet")
+                            End If
                         Catch ex As Exception
                             Throw ex
                         Finally
-                            ' Runs even when the update throws, and the exception then skips the
+                            ' Runs even when the update fails, and the exception then skips the
                             ' grid update below.
                             clsDB.CloseDB(db)
                         End Try
@@ -303,9 +305,9 @@ Public Class frmCondSet
                             ")"
                     ' The SearchSet values are positional: id, Syubetu, the source name with a
                     ' fixed prefix, comment, ShowHP always False, and SortNo equal to the new id.
-                    ' A False result rolls back and skips copying conditions.
+                    ' A False result fails the copy, and the Catch below rolls back.
                     If clsDB.UpdateData(db, sql, trn, False) = False Then
-                        trn.Rollback()
+                        Throw New Exception(sql)
                     Else
 
                         ' ***  元のSearchConditions内容でコピーデータを作成
@@ -331,7 +333,8 @@ Public Class frmCondSet
                                         "'" & Replace(row(8).ToString, "'", "''") & "', " & _
                                         "'" & Replace(row(9).ToString, "'", "''") & "'" & _
                                         ")"
-                                clsDB.UpdateData(db, sql, trn, False)
+                                ' A condition that isn't copied fails the whole copy.
+                                If clsDB.UpdateData(db, sql, trn, False) = False Then Throw New Exception(sql)
                             Next
                         End If
 
@@ -382,13 +385,14 @@ Public Class frmCondSet
                         ' ***  SearchConditions削除
                         ' ***
                         sql = "DELETE FROM SearchConditions WHERE SetID = " & sId
-                        ' Conditions for the set are removed first, then the set row itself.
-                        clsDB.UpdateData(db, sql, trn, False)
+                        ' Conditions for the set are removed first, then the set row itself. A set
+                        ' may have no conditions, so only an error counts as a failure.
+                        If clsDB.UpdateData(db, sql, trn, True) = False Then Throw New Exception(sql)
 
                         ' ***  SearchSet削除
                         ' ***
                         sql = "DELETE FROM SearchSet WHERE SetID = " & sId
-                        clsDB.UpdateData(db, sql, trn, False)
+                        If clsDB.UpdateData(db, sql, trn, True) = False Then Throw New Exception(sql)
 
                         ' ***  正常終了
                         trn.Commit()

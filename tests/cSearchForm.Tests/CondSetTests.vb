@@ -82,6 +82,16 @@ Public Class CondSetTests
                  Dim Source = Rows(gPath, "SELECT * FROM SearchConditions WHERE SetID = 1 ORDER BY CondID").Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Skip(1)))
                  Assert.Equal(Source, Copied)
                  Assert.Equal(2, Copied.Count)
+
+                 ' A condition left under the next SetID stops a row of the copy: none of it stays.
+                 Sqlite(gPath & "B_db/B6ProDB.mdb", "INSERT INTO SearchConditions VALUES (3, 1, 5, '種別', 'syubetu', '', '', '4', '', '')")
+                 Answering(Sub() Menu(f, "tsmiCopy"),
+                           Sub(m)
+                               Assert.Equal("条件コピーエラー", m.Text)
+                               Press(m, "OK")
+                           End Sub)
+                 Assert.Empty(Rows(gPath, "SELECT * FROM SearchSet WHERE SetID = 3"))
+                 Assert.Equal(1, Rows(gPath, "SELECT * FROM SearchConditions WHERE SetID = 3").Count)
              End Sub)
     End Sub
 
