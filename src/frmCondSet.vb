@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 Imports System.Data.OleDb
 
 ''' <summary>
@@ -370,7 +369,7 @@ Public Class frmCondSet
         Try
             If grdSearchSet.SelectedCells IsNot Nothing Then
                 If MsgBox("選択されている検索条件を削除します。" & vbCrLf & _
-                          "よろしいですか？", CType(CType(MsgBoxStyle.YesNo, Integer) + CType(MsgBoxStyle.Question, Integer), MsgBoxStyle), "削除確認") = MsgBoxResult.Yes Then
+                          "よろしいですか？", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "削除確認") = MsgBoxResult.Yes Then
 
                     Dim sId As Integer = CInt(grdSearchSet.Rows(grdSearchSet.SelectedCells(0).RowIndex).Cells("SetID").Value.ToString)
 

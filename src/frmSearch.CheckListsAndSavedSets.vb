@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Data.OleDb
-Imports System.Drawing.Printing
 
 Partial Public Class frmSearch
     Inherits Form

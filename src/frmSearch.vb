@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class frmSearch
     Inherits System.Windows.Forms.Form
