@@ -73,14 +73,14 @@ Partial Public Class frmSearch
             ' those child panels are read, so a box placed directly on flpStation is ignored.
             For Each ctl As Control In flpStation.Controls
                 If TypeOf ctl Is FlowLayoutPanel Then
-                    Dim flag As Boolean = False
+                    Dim blnLineChecked As Boolean = False
                     For Each c As Control In ctl.Controls
                         If TypeOf c Is DataCheckBox Then
                             With CType(c, DataCheckBox)
                                 If .check_type = DataCheckBox.check_types.line AndAlso .CheckBox.Checked Then
                                     If ensen_list Is Nothing Then ensen_list = New List(Of Integer)
                                     If eki_list Is Nothing Then eki_list = New List(Of Integer)
-                                    flag = True
+                                    blnLineChecked = True
                                     ensen_list.Add(.Number)
                                     ' -1 in the station list pairs this line with no single
                                     ' station. The loop stops at the first checked line box in the
@@ -93,7 +93,7 @@ Partial Public Class frmSearch
                     Next
                     ' Station boxes are read only when the line box of this group is unchecked. A
                     ' checked line therefore takes priority over any of its checked stations.
-                    If flag = False Then
+                    If blnLineChecked = False Then
                         For Each c As Control In ctl.Controls
                             If TypeOf c Is DataCheckBox Then
                                 With CType(c, DataCheckBox)

@@ -122,9 +122,9 @@ Partial Public Class frmSearch
                         ' Floor plans are matched on the check box text, and only among direct
                         ' children of flpMadori.
                         For Each s As String In RCond.Madori
-                            For Each cFlp As Control In flpMadori.Controls
-                                If TypeOf cFlp Is DataCheckBox Then
-                                    Dim cMad As DataCheckBox = CType(cFlp, DataCheckBox)
+                            For Each cd As Control In flpMadori.Controls
+                                If TypeOf cd Is DataCheckBox Then
+                                    Dim cMad As DataCheckBox = CType(cd, DataCheckBox)
                                     If cMad.CheckBox.Text = s Then
                                         cMad.CheckBox.Checked = True
                                         Exit For
@@ -191,11 +191,11 @@ Partial Public Class frmSearch
                         ' Saved IDs are matched against each box's Number. IDs with no box are
                         ' ignored.
                         For Each i As Integer In RCond.IDs
-                            For Each cFlp As Control In flpTokusen.Controls
-                                If TypeOf cFlp Is DataCheckBox Then
-                                    Dim cMad As DataCheckBox = CType(cFlp, DataCheckBox)
-                                    If cMad.Number = i Then
-                                        cMad.CheckBox.Checked = True
+                            For Each cd As Control In flpTokusen.Controls
+                                If TypeOf cd Is DataCheckBox Then
+                                    Dim cTokusen As DataCheckBox = CType(cd, DataCheckBox)
+                                    If cTokusen.Number = i Then
+                                        cTokusen.CheckBox.Checked = True
                                         Exit For
                                     End If
                                 End If
@@ -203,11 +203,11 @@ Partial Public Class frmSearch
                         Next
                     Case "特色コード"
                         For Each i As Integer In RCond.IDs
-                            For Each cFlp As Control In flpTokusyoku.Controls
-                                If TypeOf cFlp Is DataCheckBox Then
-                                    Dim cMad As DataCheckBox = CType(cFlp, DataCheckBox)
-                                    If cMad.Number = i Then
-                                        cMad.CheckBox.Checked = True
+                            For Each cd As Control In flpTokusyoku.Controls
+                                If TypeOf cd Is DataCheckBox Then
+                                    Dim cTokusyoku As DataCheckBox = CType(cd, DataCheckBox)
+                                    If cTokusyoku.Number = i Then
+                                        cTokusyoku.CheckBox.Checked = True
                                         Exit For
                                     End If
                                 End If
@@ -259,9 +259,9 @@ Partial Public Class frmSearch
             txtAddress.Text = ""
             txtRoomCountF.Text = ""
             txtRoomCountT.Text = ""
-            For Each cFlp As Control In flpMadori.Controls
-                If TypeOf cFlp Is DataCheckBox Then
-                    Dim cMad As DataCheckBox = CType(cFlp, DataCheckBox)
+            For Each cd As Control In flpMadori.Controls
+                If TypeOf cd Is DataCheckBox Then
+                    Dim cMad As DataCheckBox = CType(cd, DataCheckBox)
                     cMad.CheckBox.Checked = False
                 End If
             Next
@@ -298,16 +298,16 @@ Partial Public Class frmSearch
             txtName.Text = ""
             txtWebComment.Text = ""
             txtMemo.Text = ""
-            For Each cFlp As Control In flpTokusen.Controls
-                If TypeOf cFlp Is DataCheckBox Then
-                    Dim cMad As DataCheckBox = CType(cFlp, DataCheckBox)
-                    cMad.CheckBox.Checked = False
+            For Each cd As Control In flpTokusen.Controls
+                If TypeOf cd Is DataCheckBox Then
+                    Dim cTokusen As DataCheckBox = CType(cd, DataCheckBox)
+                    cTokusen.CheckBox.Checked = False
                 End If
             Next
-            For Each cFlp As Control In flpTokusyoku.Controls
-                If TypeOf cFlp Is DataCheckBox Then
-                    Dim cMad As DataCheckBox = CType(cFlp, DataCheckBox)
-                    cMad.CheckBox.Checked = False
+            For Each cd As Control In flpTokusyoku.Controls
+                If TypeOf cd Is DataCheckBox Then
+                    Dim cTokusyoku As DataCheckBox = CType(cd, DataCheckBox)
+                    cTokusyoku.CheckBox.Checked = False
                 End If
             Next
 
@@ -501,7 +501,7 @@ Partial Public Class frmSearch
     '-------------------------------------------------------------------------------------------------------------
     '検索後処理
     '-------------------------------------------------------------------------------------------------------------
-    Private Sub SearchComlete(ByVal Dt As DataTable)
+    Private Sub SearchComplete(ByVal Dt As DataTable)
         Try
             ' Searching stays True while the grid is rebound and its columns rearranged.
             Searching = True
@@ -546,7 +546,7 @@ Partial Public Class frmSearch
     Private Sub cConditions_SearchComplete(ByVal Dt As System.Data.DataTable) Handles cConditions.SearchComplete
         ' SearchComplete may be raised off the UI thread. Invoke runs the grid update on the
         ' form's thread and waits for it to finish.
-        Me.Invoke(New SearchComleteDelegate(AddressOf SearchComlete), Dt)
+        Me.Invoke(New SearchCompleteDelegate(AddressOf SearchComplete), Dt)
     End Sub
 
     '-------------------------------------------------------------------------------------------------------------

@@ -101,7 +101,7 @@ Partial Public Class frmSearch
     End Enum
 
     ''' <summary>検索完了時に画面スレッドで結果を表示する</summary>
-    Private Delegate Sub SearchComleteDelegate(ByVal Dt As DataTable)
+    Private Delegate Sub SearchCompleteDelegate(ByVal Dt As DataTable)
 
     ''' <summary>クローズイベント</summary>
     Public Const WM_CLOSE As Integer = &H10
