@@ -137,8 +137,8 @@ Partial Public Class frmSearch
             ' setSyubetu has restored that choice.
             Me.setCombo()       'ランクがらみ
             Me.setMadori()      '間取り
-            Me.setTokusen()     '特線
-            Me.setTokusyoku()   '特殊
+            Me.setTokusen()     '特選
+            Me.setTokusyoku()   '特色
             Me.WindowSet()
 
             ' setCombo fills the fixed lists only while Loading is True. Clearing it here means
@@ -235,7 +235,7 @@ Partial Public Class frmSearch
 
     End Sub
 
-    'ランク系をグロット
+    'ランク系をセット
     Private Sub setCombo()
 
         Dim cOleDB As OleDb.OleDbConnection = Nothing

@@ -432,7 +432,7 @@ Partial Public Class frmSearch
             Me.MinimumSize = New Size(776, 589)
             SplitContainer.Panel1MinSize = 25
             SplitContainer.Panel2MinSize = 25
-            ' The lower panel gets about 250 pixels and the grid area takes the rest.
+            ' The lower panel, the grid, gets about 250 pixels and the conditions the rest.
             SplitContainer.SplitterDistance = SplitContainer.Height - 250
         Else
             picOrientation.Image = My.Resources.GoLtrHS

@@ -164,7 +164,7 @@ Partial Public Class frmSearch
     Private SetID As Integer = -1
 
     ''' <summary>
-    ''' 呼び出されたフォームか？マルチウィンドウ改修用
+    ''' 駅のチェックから沿線のチェックを変えている最中か
     ''' </summary>
     Private FromChild As Boolean = False
 
