@@ -39,7 +39,7 @@ Public Class clsDB
             Dim myLog As clsLog = Nothing
             Try
                 myLog = New clsLog("DBLog.log")
-                myLog.WriteLog("【OpenDB】" + ex.Message.ToString)
+                myLog.WriteLog("【OpenDB】" + ex.Message)
             Catch
             Finally
                 If myLog IsNot Nothing Then
@@ -87,7 +87,7 @@ Public Class clsDB
             Dim myLog As clsLog = Nothing
             Try
                 myLog = New clsLog("DBLog.log")
-                myLog.WriteLog("【GetDataFromSql】" + ex.Message.ToString)
+                myLog.WriteLog("【GetDataFromSql】" + ex.Message)
             Catch
             Finally
                 If myLog IsNot Nothing Then
@@ -131,7 +131,7 @@ Public Class clsDB
                 myLog = New clsLog("DBLog.log")
                 ' The SQL text is logged as well, so the failing statement can be found in the
                 ' log.
-                myLog.WriteLog("【UpdateData】" + ex.Message.ToString & "[" & strSql & "]")
+                myLog.WriteLog("【UpdateData】" + ex.Message & "[" & strSql & "]")
             Catch
             Finally
                 If myLog IsNot Nothing Then
